@@ -6,8 +6,9 @@ Partial Public Class ClsGeneWaveModel
         Dim n As Integer = CInt(InputData.DataNum)
         Dim dt As Double = InputData.TimeStep
         Dim h As Double = InputData.DampingRatio
+        '波形の後ろは0で埋め、FFTの周期の折り返しが波形に入らないようにする
         Dim nfft As Integer = 2
-        Do While nfft < n
+        Do While nfft < 2 * n
             nfft *= 2
         Loop
 

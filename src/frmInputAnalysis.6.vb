@@ -25,5 +25,14 @@ Partial Public Class frmInputAnalysis
                 Һ(form, disposing)
             End Try
         End Sub
+        Friend Shared Sub Һ(ByVal container As Object)
+            CType(container, System.ComponentModel.IContainer).Dispose()
+        End Sub
+        ''' <summary>
+        ''' Reaches the base Form.Dispose(disposing) through the form's DisposeBase.
+        ''' </summary>
+        Friend Shared Sub Һ(ByVal form As Object, ByVal disposing As Boolean)
+            CType(form, frmInputAnalysis).DisposeBase(disposing)
+        End Sub
     End Class
 End Class

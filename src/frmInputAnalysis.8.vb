@@ -26,7 +26,7 @@ Partial Public Class frmInputAnalysis
     '
     '********************************************************************************
 
-    Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click, Button7.Click
         Dim tmppath As String
         Dim dataPathMem As String
         Dim dataFileNameMem As String
@@ -109,8 +109,8 @@ Partial Public Class frmInputAnalysis
                     Me.RadioButton4.Visible = False
                     Me.RadioButton5.Visible = False
 
-                    Me.GroupBox9.Visible = True
-                    Me.GroupBox14.Visible = True
+                    Me.GroupBox9.Enabled = True
+                    Me.GroupBox14.Enabled = True
 
                     Me.PictureBox1.Image = Nothing
 
@@ -132,7 +132,7 @@ Partial Public Class frmInputAnalysis
         Me.DataChangeFlag = True
     End Sub
 
-    Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
         If Me.CheckBox12.Checked Then                               '区切り
             ' The count and digit checks apply only when CheckBox12 is selected, because only that
             ' mode shows TextBox18 and TextBox23.
@@ -171,7 +171,7 @@ Partial Public Class frmInputAnalysis
         Me.DataChangeFlag = True
     End Sub
 
-    Public Sub RadioButton_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Public Sub RadioButton_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles CheckBox9.CheckedChanged, CheckBox10.CheckedChanged, CheckBox11.CheckedChanged, CheckBox12.CheckedChanged
         ' Setting Checked below raises this handler again for the other boxes; f blocks that
         ' re-entry so the four boxes act as one exclusive group.
         If Not f Then
@@ -218,13 +218,13 @@ Partial Public Class frmInputAnalysis
         End If
     End Sub
 
-    Private Sub Button7_Click1(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub Button7_Click1(ByVal sender As Object, ByVal e As EventArgs) Handles Label25.TextChanged
         If Me.Label25.Text <> "" Then
             Me.Button7.Enabled = True
         End If
     End Sub
 
-    Private Sub DispTargetSpectrumData(ByVal newTargetFile As Boolean)
+    Public Sub DispTargetSpectrum(ByVal newTargetFile As Boolean)
         '目標スペクトルの存在する行数を取得
         Dim i As Integer
 
@@ -245,7 +245,7 @@ Partial Public Class frmInputAnalysis
         Call Me.DrawSpectrumFunction()
     End Sub
 
-    Private Sub GetTargetSpectrumData()
+    Public Sub SetTargetSpectrum()
         Dim CntA As Integer
         ' While the form is loading, the sheet may be half filled, so it is not read back into
         ' SpectrumData.
@@ -385,7 +385,7 @@ Partial Public Class frmInputAnalysis
     ''' <summary>
     ''' Runs Button8's handler, so the same input checks apply before the wave is rebuilt.
     ''' </summary>
-    Private Sub Button11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button11.Click
         Me.Button8.PerformClick()
         Me.DataChangeFlag = True
     End Sub
@@ -394,7 +394,7 @@ Partial Public Class frmInputAnalysis
     ''' <summary>
     ''' Every cell edit re-reads the target spectrum and redraws its graph.
     ''' </summary>
-    Private Sub Sheet1_Change(ByVal sender As Object, ByVal e As SheetViewEventArgs)
+    Private Sub Sheet1_Change(ByVal sender As Object, ByVal e As SheetViewEventArgs) Handles Fs1.Change
         Call SetTargetSpectrum()
         Call DrawSpectrumFunction()
     End Sub
@@ -711,7 +711,7 @@ Partial Public Class frmInputAnalysis
         drgr.DisposePicture()
     End Sub
 
-    Private Sub TrifunacCheckBox_CheckChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TrifunacCheckBox_CheckChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox13.CheckedChanged
         ' Only velocity and displacement are recalculated and redrawn here; the acceleration graph
         ' is left as it is.
         TrifunacFlag = CheckBox13.Checked
@@ -720,15 +720,15 @@ Partial Public Class frmInputAnalysis
         Call DrawDisFunction()
     End Sub
 
-    Private Sub RandDamping_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RandDamping_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RandDamping.Click
         DrawSolveSpectrumFunction(1)
     End Sub
 
-    Private Sub UniformDuration_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub UniformDuration_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UniformDuration.Click
         DrawSolveSpectrumFunction(2)
     End Sub
 
-    Private Sub DataPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DataPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DataPrint.Click
         ' The shared position is set before the print form is created; it is offset 120 from this
         ' form's position.
         FormPosX = getFormPointX(Me) + 120      'add 2014/11/14
@@ -742,7 +742,7 @@ Partial Public Class frmInputAnalysis
         fm.ShowDialog(Me)
     End Sub
 
-    Private Sub SolveDataSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SolveDataSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SolveDataSave.Click
         Dim i As Long
         Dim j As Long
         '   ファイルパス・名・拡張子分割用

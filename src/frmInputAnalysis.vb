@@ -13,26 +13,31 @@ Partial Public Class frmInputAnalysis
 #Region "方法"
 
     ''' <param name="CtrlColl">表單的控制項集合</param>
-    Private Sub SetEvent(ByVal CtrlColl As System.Windows.Forms.Control.ControlCollection)
-
+    Public Sub SetEvent(ByVal CtrlColl As System.Windows.Forms.Control.ControlCollection)
+        'コンテナの中のコントロールにも設定する
+        InputAnalysisLogic.SetControlEvents(Me, CtrlColl.Owner)
+        For Each ctrl As System.Windows.Forms.Control In CtrlColl
+            If ctrl.HasChildren Then SetEvent(ctrl.Controls)
+        Next
     End Sub
 
     ''' <param name="sender">觸發事件的物件</param>
     ''' <param name="e">System.EventArgs 類別或其衍生類別的系統產生物件</param>
     Private Sub CtrlEnterEvent(ByVal sender As Object, ByVal e As System.EventArgs)
-
+        InputAnalysisLogic.CtrlEnterEvent(Me, sender, e)
     End Sub
 
     ''' <param name="sender">觸發事件的物件-所有物件</param>
     ''' <param name="e">System.EventArgs 類別或其衍生類別的系統產生物件</param>
     Private Sub CtrlTextChangedEvent(ByVal sender As Object, ByVal e As System.EventArgs)
-
+        InputAnalysisLogic.CtrlTextChangedEvent(Me, sender, e)
     End Sub
 
     ''' <summary>
-    ''' Has no Handles clause, so it runs only if attached with AddHandler.
+    ''' Has no Handles clause; SetEvent attaches it with AddHandler.
     ''' </summary>
     Private Sub CtrlCheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+        InputAnalysisLogic.CtrlCheckedChanged(Me, sender, e)
     End Sub
 
 #End Region
@@ -40,18 +45,17 @@ Partial Public Class frmInputAnalysis
 #Region "事件"
 
     ''' <summary>
-    ''' Wired to the form's KeyDown by Handles; the body is empty, so e.Handled stays False and
-    ''' every key goes on to normal processing.
+    ''' Wired to the form's KeyDown by Handles (KeyPreview is on); Enter moves to the next control.
     ''' </summary>
     Private Sub FrmEnterNext_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
-
+        InputAnalysisLogic.FormKeyDown(Me, sender, e)
     End Sub
 
     ''' <summary>
-    ''' Leaves e.Handled False, so typed characters reach the control unchanged.
+    ''' Swallows the Enter character, so it does not beep; other characters reach the control.
     ''' </summary>
     Private Sub FrmEnterNext_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
-
+        InputAnalysisLogic.FormKeyPress(Me, sender, e)
     End Sub
 
 #End Region

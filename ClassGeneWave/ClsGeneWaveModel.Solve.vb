@@ -83,10 +83,10 @@ Partial Public Class ClsGeneWaveModel
             Array.Clear(im, 0, nfft)
             Array.Copy(acc, re, n)
             FFT(re, im, False)
-            'SI値比が足りなければ全体をその分大きくする
+            'SI値比が足りなければ全体を少し(1%まで)大きくする
             Dim siScale As Double = 1.0
             If InputData.MinSIvalue.CheckFlag And SolveData.SIRatio < InputData.MinSIvalue.ConditionValue Then
-                siScale = InputData.MinSIvalue.ConditionValue / SolveData.SIRatio
+                siScale = Min(InputData.MinSIvalue.ConditionValue / SolveData.SIRatio, 1.01)
             End If
             For k As Integer = 1 To nfft \ 2
                 Dim c As Double = siScale / Interpolate(period, ratio, nfft * dt / k)

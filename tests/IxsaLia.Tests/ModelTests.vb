@@ -35,14 +35,19 @@ Public Class ModelTests
         Return w * xmax
     End Function
 
-    <Fact>
-    Public Sub KnetRecordIsBuiltInGalWithMeanRemoved()
-        Dim m As New ClsGeneWaveModel
-        m.InputData.WaveLine.AddRange({"Origin Time       2024/01/01 16:10:00", "Lat.              37.5", "Long.             137.2",
+    ''' <summary>K-NET ASCII 形式の見出し 17 行(200Hz)</summary>
+    Friend Shared Function KnetHeader() As String()
+        Return {"Origin Time       2024/01/01 16:10:00", "Lat.              37.5", "Long.             137.2",
             "Depth. (km)       16", "Mag.              7.6", "Station Code      ABC001", "Station Lat.      37.4",
             "Station Long.     137.3", "Station Height(m) 10", "Record Time       2024/01/01 16:10:10",
             "Sampling Freq(Hz) 200Hz", "Duration Time(s)  0.045", "Dir.              N-S",
-            "Scale Factor      3920(gal)/6182761", "Max. Acc. (gal)   0.254", "Last Correction   2024/01/01 16:10:10", "Memo."})
+            "Scale Factor      3920(gal)/6182761", "Max. Acc. (gal)   0.254", "Last Correction   2024/01/01 16:10:10", "Memo."}
+    End Function
+
+    <Fact>
+    Public Sub KnetRecordIsBuiltInGalWithMeanRemoved()
+        Dim m As New ClsGeneWaveModel
+        m.InputData.WaveLine.AddRange(KnetHeader())
         m.InputData.WaveLine.Add("   100   200   300   400   500   600   700   800")
         m.InputData.WaveLine.Add("   900")
         Assert.True(m.CheckKNETandKiKnet())

@@ -228,9 +228,9 @@ Partial Public Class frmInputAnalysis
             If GeneWaveData.InputData.InitialMode = 1 Then
                 Dim mdt As Double = GeneWaveData.InputData.TimeStep
                 Dim miDataNum As Long
-                If form.CheckBox1.Checked Then
+                If form.CheckBox1.Checked And mdt > 0 Then
                     miDataNum = CLng(60.0R / mdt)
-                ElseIf form.CheckBox2.Checked Then
+                ElseIf form.CheckBox2.Checked And mdt > 0 Then
                     miDataNum = CLng(120 / mdt)
                 End If
 
@@ -243,8 +243,8 @@ Partial Public Class frmInputAnalysis
         End Sub
         Friend Shared Sub SetKeisanJyoken(ByVal form As Object)
             If Not form.frmLoadingFlag Then
-                GeneWaveData.InputData.TimeStep = form.TextBox2.Text
-                GeneWaveData.InputData.DataNum = CLng(form.TextBox3.Text)
+                GeneWaveData.InputData.TimeStep = ChgDb(form.TextBox2.Text)
+                GeneWaveData.InputData.DataNum = CLng(ChgDb(form.TextBox3.Text))
                 GeneWaveData.InputData.RandomInitialNumber = CLng(form.TextBox5.Text)
                 GeneWaveData.InputData.JenningsM = form.TextBox6.Text
                 If form.RadioButton1.Checked Then
@@ -285,9 +285,9 @@ Partial Public Class frmInputAnalysis
                 If GeneWaveData.InputData.InitialMode = 1 Then
                     Dim mdt As Double = GeneWaveData.InputData.TimeStep
                     Dim miDataNum As Long
-                    If form.CheckBox1.Checked Then
+                    If form.CheckBox1.Checked And mdt > 0 Then
                         miDataNum = CLng(60.0R / mdt)
-                    ElseIf form.CheckBox2.Checked Then
+                    ElseIf form.CheckBox2.Checked And mdt > 0 Then
                         miDataNum = CLng(120 / mdt)
                     End If
                     GeneWaveData.InputData.DataNum = miDataNum
@@ -380,10 +380,10 @@ Partial Public Class frmInputAnalysis
             GeneWaveData.InputData.Title = form.TextBox1.Text
         End Sub
         Friend Shared Sub TextBox2_TextChanged(ByVal form As Object, ByVal sender As Object, ByVal e As Object)
-            form.TextBox4.Text = CLng(CDec(form.TextBox2.Text) * CDec(form.TextBox3.Text))
+            form.TextBox4.Text = ChgDb(form.TextBox2.Text) * ChgDb(form.TextBox3.Text)
         End Sub
         Friend Shared Sub TextBox3_TextChanged(ByVal form As Object, ByVal sender As Object, ByVal e As Object)
-            form.TextBox4.Text = CLng(CDec(form.TextBox2.Text) * CDec(form.TextBox3.Text))
+            form.TextBox4.Text = ChgDb(form.TextBox2.Text) * ChgDb(form.TextBox3.Text)
         End Sub
         Friend Shared Sub DispWaveData(ByVal form As Object)
             form.TextBox1.Text = GeneWaveData.InputData.Title
@@ -473,11 +473,11 @@ Partial Public Class frmInputAnalysis
                     GeneWaveData.InputData.DelimitType = 3
                 End If
 
-                GeneWaveData.InputData.OneLineDataNum = CInt(form.TextBox18.Text)
-                GeneWaveData.InputData.OneDataKetaNum = CInt(form.TextBox23.Text)
-                GeneWaveData.InputData.WaveHederNum = CInt(form.TextBox19.Text)
-                GeneWaveData.InputData.WaveMaxDataNum = CLng(form.TextBox20.Text)
-                GeneWaveData.InputData.WaveTimeStep = form.TextBox21.Text
+                GeneWaveData.InputData.OneLineDataNum = CInt(ChgDb(form.TextBox18.Text))
+                GeneWaveData.InputData.OneDataKetaNum = CInt(ChgDb(form.TextBox23.Text))
+                GeneWaveData.InputData.WaveHederNum = CInt(ChgDb(form.TextBox19.Text))
+                GeneWaveData.InputData.WaveMaxDataNum = CLng(ChgDb(form.TextBox20.Text))
+                GeneWaveData.InputData.WaveTimeStep = ChgDb(form.TextBox21.Text)
                 GeneWaveData.InputData.WaveTani = form.ComboBox1.SelectedItem
             End If
         End Sub

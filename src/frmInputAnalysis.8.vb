@@ -136,13 +136,13 @@ Partial Public Class frmInputAnalysis
         If Me.CheckBox12.Checked Then                               '区切り
             ' The count and digit checks apply only when CheckBox12 is selected, because only that
             ' mode shows TextBox18 and TextBox23.
-            If CDbl(Me.TextBox18.Text) <= 0 Then
+            If ChgDb(Me.TextBox18.Text) <= 0 Then
                 MsgBox("１行のデータ数は、１以上です" & vbCrLf &
                        "データ形式を確認してください")
                 Me.TextBox18.Focus()
                 Exit Sub
             End If
-            If CDbl(Me.TextBox23.Text) <= 0 Then
+            If ChgDb(Me.TextBox23.Text) <= 0 Then
                 MsgBox("１データの桁数は、１以上です" & vbCrLf &
                        "データ形式を確認してください")
                 Me.TextBox23.Focus()
@@ -151,7 +151,7 @@ Partial Public Class frmInputAnalysis
         End If
         ' Validation runs before SetWaveData so a zero or negative time step never reaches the
         ' wave builders.
-        If CDbl(Me.TextBox21.Text) <= 0 Then                        '時間間隔
+        If ChgDb(Me.TextBox21.Text) <= 0 Then                       '時間間隔
             MsgBox("時間間隔が、0.00(Sec)です" & vbCrLf &
                    "波形データの時間間隔を確認してください")
             Me.TextBox21.Focus()

@@ -150,7 +150,6 @@ Partial Public Class frmInputAnalysis
                     DirectCast(frm, frmInputAnalysis).Button2.PerformClick()
                 Case MsgBoxResult.No
                     DirectCast(frm, frmInputAnalysis).DataChangeFlag = False
-                    Exit Sub
                 Case MsgBoxResult.Cancel
                     Exit Sub
             End Select
@@ -298,7 +297,7 @@ Partial Public Class frmInputAnalysis
         End Sub
 
         Friend Shared Sub CtrlCheckedChanged(frm As Object, sender As Object, e As Object)
-            If Not DirectCast(frm, frmInputAnalysis).frmLoadingFlag AndAlso TypeOf sender Is RadioButton Then
+            If Not DirectCast(frm, frmInputAnalysis).frmLoadingFlag AndAlso (TypeOf sender Is RadioButton OrElse TypeOf sender Is CheckBox) Then
                 DirectCast(frm, frmInputAnalysis).DataChangeFlag = True
             End If
         End Sub

@@ -195,7 +195,9 @@ Public Class FormTests
                   Dim fm As frmInputAnalysis = OpenForm(New ClsGeneWaveModel)
                   '継続時間 = 時間刻み × データ数
                   fm.TextBox2.Text = "0.02"
-                  Assert.Equal("82", fm.TextBox4.Text)
+                  Assert.Equal("81.92", fm.TextBox4.Text)
+                  fm.TextBox2.Text = ""
+                  Assert.Equal("0", fm.TextBox4.Text)
                   fm.TextBox2.Text = "0.01"
 
                   '乱数の初期値は二つの欄で同じ
@@ -305,11 +307,14 @@ Public Class FormTests
                       fm.TextBox21.Text = "0"
                       fm.Button8.PerformClick()
                       Assert.Equal(1, answer.Messages)
+                      fm.TextBox21.Text = ""
+                      fm.Button8.PerformClick()
+                      Assert.Equal(2, answer.Messages)
                       Assert.False(GeneWaveData.InputData.WaveDataFlag)
 
                       fm.TextBox21.Text = "0.01"
                       fm.Button11.PerformClick()
-                      Assert.Equal(1, answer.Messages)
+                      Assert.Equal(2, answer.Messages)
                   End Using
                   Assert.True(GeneWaveData.InputData.WaveDataFlag)
                   Assert.Equal({1.0, 2.0, 3.0, 4.0, 5.0}, GeneWaveData.InputData.WaveData)
@@ -393,7 +398,14 @@ Public Class FormTests
                       fm.TextBox2.Text = "0"
                       fm.Button1.PerformClick()
                       Assert.Same(fm.TabPage1, fm.TabControl1.SelectedTab)
+                      '継続時間一定で空の時間刻みも同じ
+                      fm.RadioButton2.Checked = True
+                      fm.TextBox2.Text = ""
+                      fm.Button1.PerformClick()
+                      Assert.Equal(2, answer.Messages)
+                      fm.RadioButton1.Checked = True
                       fm.TextBox2.Text = "0.01"
+                      fm.TextBox3.Text = "4096"
 
                       '減衰定数 1 は目標スペクトルタブ
                       fm.TextBox22.Text = "1"
@@ -426,7 +438,7 @@ Public Class FormTests
                       fm.TextBox1.Text = ""
                       fm.Button1.PerformClick()
                       Assert.Same(fm.TabPage1, fm.TabControl1.SelectedTab)
-                      Assert.Equal(6, answer.Messages)
+                      Assert.Equal(7, answer.Messages)
                   End Using
                   Assert.Equal(0, GeneWaveData.SolveData.AccData.Count)
               End Sub)

@@ -5,17 +5,17 @@ Imports Microsoft.VisualBasic.CompilerServices
 Partial Public Class frmInputAnalysis
     Inherits System.Windows.Forms.Form
 
-    Partial Friend Class Μ
+    Partial Friend Class FormProxies
         ''' <summary>
         ''' Every cast in this class throws InvalidCastException when target has another type, and
         ''' NullReferenceException when target is Nothing. ForeColor is inherited by child controls
         ''' that do not set their own.
         ''' </summary>
-        Friend Shared Sub ejr(target As Object, value As Color)
+        Friend Shared Sub SetForeColor1(target As Object, value As Color)
             CType(target, Control).ForeColor = value
         End Sub
 
-        Friend Shared Sub dwg(target As Object, value As String)
+        Friend Shared Sub SetLabelText1(target As Object, value As String)
             CType(target, Label).Text = value
         End Sub
 
@@ -24,7 +24,7 @@ Partial Public Class frmInputAnalysis
         ''' gives "1,234.50" under an English culture. Named styles such as "Fixed" or "Percent" are
         ''' accepted as well as patterns.
         ''' </summary>
-        Friend Shared Function dwh(expression As Object, style As String) As String
+        Friend Shared Function FormatText1(expression As Object, style As String) As String
             Return Format(expression, style)
         End Function
 
@@ -32,7 +32,7 @@ Partial Public Class frmInputAnalysis
         ''' CStr uses the current culture, so 1.5 becomes "1,5" where the decimal separator is a
         ''' comma.
         ''' </summary>
-        Friend Shared Function epc(value As Double) As String
+        Friend Shared Function ToText1(value As Double) As String
             Return CStr(value)
         End Function
 
@@ -40,158 +40,158 @@ Partial Public Class frmInputAnalysis
         ''' VB treats a Nothing string as empty when concatenating, so a missing part drops out
         ''' instead of throwing.
         ''' </summary>
-        Friend Shared Function ewx(first As String, second As String, third As String) As String
+        Friend Shared Function Concat1(first As String, second As String, third As String) As String
             Return first + second + third
         End Function
 
-        Friend Shared Sub dwi(target As Object, value As String)
+        Friend Shared Sub SetTextBoxText1(target As Object, value As String)
             CType(target, TextBox).Text = value
         End Sub
 
-        Friend Shared Function egm() As Color
+        Friend Shared Function GetBlack1() As Color
             Return Color.Black
         End Function
 
-        Friend Shared Sub ejs(target As Object, value As Color)
+        Friend Shared Sub SetForeColor2(target As Object, value As Color)
             CType(target, Control).ForeColor = value
         End Sub
 
-        Friend Shared Sub dwj(target As Object, value As String)
+        Friend Shared Sub SetLabelText2(target As Object, value As String)
             CType(target, Label).Text = value
         End Sub
 
-        Friend Shared Function egn() As Color
+        Friend Shared Function GetRed1() As Color
             Return Color.Red
         End Function
 
-        Friend Shared Sub ejt(target As Object, value As Color)
+        Friend Shared Sub SetForeColor3(target As Object, value As Color)
             CType(target, Control).ForeColor = value
         End Sub
 
-        Friend Shared Sub dwk(target As Object, value As String)
+        Friend Shared Sub SetLabelText3(target As Object, value As String)
             CType(target, Label).Text = value
         End Sub
 
-        Friend Shared Sub dwl(target As Object, value As String)
+        Friend Shared Sub SetTextBoxText2(target As Object, value As String)
             CType(target, TextBox).Text = value
         End Sub
 
-        Friend Shared Function ego() As Color
+        Friend Shared Function GetBlack2() As Color
             Return Color.Black
         End Function
 
-        Friend Shared Sub eju(target As Object, value As Color)
+        Friend Shared Sub SetForeColor4(target As Object, value As Color)
             CType(target, Control).ForeColor = value
         End Sub
 
-        Friend Shared Sub dwm(target As Object, value As String)
+        Friend Shared Sub SetLabelText4(target As Object, value As String)
             CType(target, Label).Text = value
         End Sub
 
-        Friend Shared Function dwn(expression As Object, style As String) As String
+        Friend Shared Function FormatText2(expression As Object, style As String) As String
             Return Format(expression, style)
         End Function
 
-        Friend Shared Function epd(value As Double) As String
+        Friend Shared Function ToText2(value As Double) As String
             Return CStr(value)
         End Function
 
-        Friend Shared Function ewy(first As String, second As String, third As String) As String
+        Friend Shared Function Concat2(first As String, second As String, third As String) As String
             Return first + second + third
         End Function
 
-        Friend Shared Sub dwo(target As Object, value As String)
+        Friend Shared Sub SetTextBoxText3(target As Object, value As String)
             CType(target, TextBox).Text = value
         End Sub
 
-        Friend Shared Function egp() As Color
+        Friend Shared Function GetBlack3() As Color
             Return Color.Black
         End Function
 
-        Friend Shared Sub ejv(target As Object, value As Color)
+        Friend Shared Sub SetForeColor5(target As Object, value As Color)
             CType(target, Control).ForeColor = value
         End Sub
 
-        Friend Shared Sub dwp(target As Object, value As String)
+        Friend Shared Sub SetLabelText5(target As Object, value As String)
             CType(target, Label).Text = value
         End Sub
 
-        Friend Shared Function egq() As Color
+        Friend Shared Function GetRed2() As Color
             Return Color.Red
         End Function
 
-        Friend Shared Sub ejw(target As Object, value As Color)
+        Friend Shared Sub SetForeColor6(target As Object, value As Color)
             CType(target, Control).ForeColor = value
         End Sub
 
-        Friend Shared Sub dwq(target As Object, value As String)
+        Friend Shared Sub SetLabelText6(target As Object, value As String)
             CType(target, Label).Text = value
         End Sub
 
-        Friend Shared Sub dwr(target As Object, value As String)
+        Friend Shared Sub SetTextBoxText4(target As Object, value As String)
             CType(target, TextBox).Text = value
         End Sub
 
-        Friend Shared Function egr() As Color
+        Friend Shared Function GetBlack4() As Color
             Return Color.Black
         End Function
 
-        Friend Shared Sub ejx(target As Object, value As Color)
+        Friend Shared Sub SetForeColor7(target As Object, value As Color)
             CType(target, Control).ForeColor = value
         End Sub
 
-        Friend Shared Sub dws(target As Object, value As String)
+        Friend Shared Sub SetLabelText7(target As Object, value As String)
             CType(target, Label).Text = value
         End Sub
 
         ''' <summary>
         ''' Disabling a control also disables every control it contains.
         ''' </summary>
-        Friend Shared Sub clq(target As Object, value As Boolean)
+        Friend Shared Sub SetEnabled1(target As Object, value As Boolean)
             CType(target, Control).Enabled = value
         End Sub
 
-        Friend Shared Sub clr(target As Object, value As Boolean)
+        Friend Shared Sub SetEnabled2(target As Object, value As Boolean)
             CType(target, Control).Enabled = value
         End Sub
 
-        Friend Shared Sub dwt(target As Object, value As String)
+        Friend Shared Sub SetTextBoxText5(target As Object, value As String)
             CType(target, TextBox).Text = value
         End Sub
 
-        Friend Shared Sub dwu(target As Object, value As String)
+        Friend Shared Sub SetTextBoxText6(target As Object, value As String)
             CType(target, TextBox).Text = value
         End Sub
 
-        Friend Shared Sub dwv(target As Object, value As String)
+        Friend Shared Sub SetTextBoxText7(target As Object, value As String)
             CType(target, TextBox).Text = value
         End Sub
 
-        Friend Shared Sub dww(target As Object, value As String)
+        Friend Shared Sub SetTextBoxText8(target As Object, value As String)
             CType(target, TextBox).Text = value
         End Sub
 
-        Friend Shared Sub dwx(target As Object, value As String)
+        Friend Shared Sub SetTextBoxText9(target As Object, value As String)
             CType(target, TextBox).Text = value
         End Sub
 
-        Friend Shared Sub dwy(target As Object, value As String)
+        Friend Shared Sub SetTextBoxText10(target As Object, value As String)
             CType(target, TextBox).Text = value
         End Sub
 
-        Friend Shared Sub dwz(target As Object, value As String)
+        Friend Shared Sub SetLabelText8(target As Object, value As String)
             CType(target, Label).Text = value
         End Sub
 
-        Friend Shared Sub dxa(target As Object, value As String)
+        Friend Shared Sub SetLabelText9(target As Object, value As String)
             CType(target, Label).Text = value
         End Sub
 
-        Friend Shared Sub dxb(target As Object, value As String)
+        Friend Shared Sub SetLabelText10(target As Object, value As String)
             CType(target, Label).Text = value
         End Sub
 
-        Friend Shared Sub dxc(target As Object, value As String)
+        Friend Shared Sub SetLabelText11(target As Object, value As String)
             CType(target, Label).Text = value
         End Sub
 
@@ -199,7 +199,7 @@ Partial Public Class frmInputAnalysis
         ''' MsgBox is modal and returns the button pressed. A Nothing title shows the application
         ''' title.
         ''' </summary>
-        Friend Shared Function ewg(prompt As Object, buttons As MsgBoxStyle, title As Object) As MsgBoxResult
+        Friend Shared Function ShowMessage1(prompt As Object, buttons As MsgBoxStyle, title As Object) As MsgBoxResult
             Return MsgBox(prompt, buttons, title)
         End Function
 
@@ -207,7 +207,7 @@ Partial Public Class frmInputAnalysis
         ''' SelectTab(String) matches the TabPage Name property, not its caption Text, so renaming a
         ''' page breaks the call.
         ''' </summary>
-        Friend Shared Sub dxd(target As Object, tabPageName As String)
+        Friend Shared Sub SelectTab1(target As Object, tabPageName As String)
             CType(target, TabControl).SelectTab(tabPageName)
         End Sub
 
@@ -215,18 +215,18 @@ Partial Public Class frmInputAnalysis
         ''' Select sets the active control of the container instead of requesting keyboard focus
         ''' directly.
         ''' </summary>
-        Friend Shared Sub bxh(target As Object)
+        Friend Shared Sub SelectControl1(target As Object)
             CType(target, Control).Select()
         End Sub
 
-        Friend Shared Function egs() As Object
+        Friend Shared Function GetDefaultCursor() As Object
             Return Cursors.Default
         End Function
 
         ''' <summary>
-        ''' value must be a Cursor; the Object-typed Cursors.Default from egs fits here.
+        ''' value must be a Cursor; the Object-typed Cursors.Default from GetDefaultCursor fits here.
         ''' </summary>
-        Friend Shared Sub cte(target As Object, value As Object)
+        Friend Shared Sub SetCursor(target As Object, value As Object)
             CType(target, Control).Cursor = CType(value, Cursor)
         End Sub
 
@@ -234,27 +234,27 @@ Partial Public Class frmInputAnalysis
         ''' Log10 never throws. Log10(1000) = 3, Log10(0) is negative infinity and a negative value
         ''' gives NaN, and these values flow on into later arithmetic and formatting.
         ''' </summary>
-        Friend Shared Function epe(value As Double) As Double
+        Friend Shared Function Log10Value1(value As Double) As Double
             Return Math.Log10(value)
         End Function
 
-        Friend Shared Function epf(value As Double) As Double
+        Friend Shared Function Log10Value2(value As Double) As Double
             Return Math.Log10(value)
         End Function
 
-        Friend Shared Function epg(value As Double) As Double
+        Friend Shared Function Log10Value3(value As Double) As Double
             Return Math.Log10(value)
         End Function
 
-        Friend Shared Function eph(value As Double) As Double
+        Friend Shared Function Log10Value4(value As Double) As Double
             Return Math.Log10(value)
         End Function
 
-        Friend Shared Function epi(value As Double) As Double
+        Friend Shared Function Log10Value5(value As Double) As Double
             Return Math.Log10(value)
         End Function
 
-        Friend Shared Function epj(value As Double) As Double
+        Friend Shared Function Log10Value6(value As Double) As Double
             Return Math.Log10(value)
         End Function
 
@@ -262,23 +262,23 @@ Partial Public Class frmInputAnalysis
         ''' Math.Round sends halves to the nearest even number: 2.5 gives 2, 3.5 gives 4 and -2.5
         ''' gives -2.
         ''' </summary>
-        Friend Shared Function epk(value As Double) As Double
+        Friend Shared Function Round1(value As Double) As Double
             Return Math.Round(value)
         End Function
 
-        Friend Shared Function epl(value As Double) As Double
+        Friend Shared Function Round2(value As Double) As Double
             Return Math.Round(value)
         End Function
 
-        Friend Shared Function epm(value As Double) As Double
+        Friend Shared Function Round3(value As Double) As Double
             Return Math.Round(value)
         End Function
 
-        Friend Shared Function epn(value As Double) As Double
+        Friend Shared Function Round4(value As Double) As Double
             Return Math.Round(value)
         End Function
 
-        Friend Shared Function egt() As Color
+        Friend Shared Function GetBlack5() As Color
             Return Color.Black
         End Function
 
@@ -286,230 +286,230 @@ Partial Public Class frmInputAnalysis
         ''' Pow(10, Log10(x)) returns x up to rounding; for example, Pow(10, 2.5) ≈ 316.23. A
         ''' negative number raised to a fractional power yields NaN, not an exception.
         ''' </summary>
-        Friend Shared Function eyd(number As Double, power As Double) As Double
+        Friend Shared Function Pow1(number As Double, power As Double) As Double
             Return Math.Pow(number, power)
         End Function
 
-        Friend Shared Function egu() As Color
+        Friend Shared Function GetLightGray1() As Color
             Return Color.LightGray
         End Function
 
-        Friend Shared Function eye(number As Double, power As Double) As Double
+        Friend Shared Function Pow2(number As Double, power As Double) As Double
             Return Math.Pow(number, power)
         End Function
 
-        Friend Shared Function epo(value As Double) As Double
+        Friend Shared Function Log10Value7(value As Double) As Double
             Return Math.Log10(value)
         End Function
 
-        Friend Shared Function eyf(number As Double, power As Double) As Double
+        Friend Shared Function Pow3(number As Double, power As Double) As Double
             Return Math.Pow(number, power)
         End Function
 
-        Friend Shared Function eyg(number As Double, power As Double) As Double
+        Friend Shared Function Pow4(number As Double, power As Double) As Double
             Return Math.Pow(number, power)
         End Function
 
-        Friend Shared Function epp(value As Double) As Double
+        Friend Shared Function Round5(value As Double) As Double
             Return Math.Round(value)
         End Function
 
-        Friend Shared Function epq(value As Double) As Double
+        Friend Shared Function Round6(value As Double) As Double
             Return Math.Round(value)
         End Function
 
-        Friend Shared Function egv() As Color
+        Friend Shared Function GetBlack6() As Color
             Return Color.Black
         End Function
 
-        Friend Shared Function eyh(number As Double, power As Double) As Double
+        Friend Shared Function Pow5(number As Double, power As Double) As Double
             Return Math.Pow(number, power)
         End Function
 
-        Friend Shared Function egw() As Color
+        Friend Shared Function GetLightGray2() As Color
             Return Color.LightGray
         End Function
 
-        Friend Shared Function eyi(number As Double, power As Double) As Double
+        Friend Shared Function Pow6(number As Double, power As Double) As Double
             Return Math.Pow(number, power)
         End Function
 
-        Friend Shared Function epr(value As Double) As Double
+        Friend Shared Function Log10Value8(value As Double) As Double
             Return Math.Log10(value)
         End Function
 
-        Friend Shared Function eyj(number As Double, power As Double) As Double
+        Friend Shared Function Pow7(number As Double, power As Double) As Double
             Return Math.Pow(number, power)
         End Function
 
-        Friend Shared Function eyk(number As Double, power As Double) As Double
+        Friend Shared Function Pow8(number As Double, power As Double) As Double
             Return Math.Pow(number, power)
         End Function
 
-        Friend Shared Function egx() As Color
+        Friend Shared Function GetRed3() As Color
             Return Color.Red
         End Function
 
-        Friend Shared Function egy() As Color
+        Friend Shared Function GetBlack7() As Color
             Return Color.Black
         End Function
 
-        Friend Shared Function egz() As Color
+        Friend Shared Function GetLightGray3() As Color
             Return Color.LightGray
         End Function
 
-        Friend Shared Function ept(value As Double) As Double
+        Friend Shared Function Log10Value9(value As Double) As Double
             Return Math.Log10(value)
         End Function
 
-        Friend Shared Function epu(value As Double) As Double
+        Friend Shared Function Log10Value10(value As Double) As Double
             Return Math.Log10(value)
         End Function
 
-        Friend Shared Function epv(value As Double) As Double
+        Friend Shared Function Log10Value11(value As Double) As Double
             Return Math.Log10(value)
         End Function
 
-        Friend Shared Function epw(value As Double) As Double
+        Friend Shared Function Log10Value12(value As Double) As Double
             Return Math.Log10(value)
         End Function
 
         ''' <summary>
         ''' Math.Abs on a Double never overflows, and NaN stays NaN.
         ''' </summary>
-        Friend Shared Function epx(value As Double) As Double
+        Friend Shared Function Abs1(value As Double) As Double
             Return Math.Abs(value)
         End Function
 
-        Friend Shared Function dxe(expression As Object, style As String) As String
+        Friend Shared Function FormatText3(expression As Object, style As String) As String
             Return Format(expression, style)
         End Function
 
-        Friend Shared Function eha() As Color
+        Friend Shared Function GetLightGray4() As Color
             Return Color.LightGray
         End Function
 
-        Friend Shared Function epy(value As Double) As Double
+        Friend Shared Function Log10Value13(value As Double) As Double
             Return Math.Log10(value)
         End Function
 
-        Friend Shared Function epz(value As Double) As Double
+        Friend Shared Function Log10Value14(value As Double) As Double
             Return Math.Log10(value)
         End Function
 
-        Friend Shared Function eqa(value As Double) As Double
+        Friend Shared Function Log10Value15(value As Double) As Double
             Return Math.Log10(value)
         End Function
 
-        Friend Shared Function eqb(value As Double) As Double
+        Friend Shared Function Log10Value16(value As Double) As Double
             Return Math.Log10(value)
         End Function
 
-        Friend Shared Function eqc(value As Double) As Double
+        Friend Shared Function Abs2(value As Double) As Double
             Return Math.Abs(value)
         End Function
 
-        Friend Shared Function dxf(expression As Object, style As String) As String
+        Friend Shared Function FormatText4(expression As Object, style As String) As String
             Return Format(expression, style)
         End Function
 
-        Friend Shared Function evp(first As String, second As String) As String
+        Friend Shared Function Concat3(first As String, second As String) As String
             Return first + second
         End Function
 
-        Friend Shared Function eqd(value As Double) As Double
+        Friend Shared Function Round7(value As Double) As Double
             Return Math.Round(value)
         End Function
 
-        Friend Shared Function eqe(value As Double) As Double
+        Friend Shared Function Round8(value As Double) As Double
             Return Math.Round(value)
         End Function
 
-        Friend Shared Function ehb() As Color
+        Friend Shared Function GetBlack8() As Color
             Return Color.Black
         End Function
 
-        Friend Shared Function eqf(value As Double) As Double
+        Friend Shared Function Abs3(value As Double) As Double
             Return Math.Abs(value)
         End Function
 
-        Friend Shared Function eqg(value As Double) As Double
+        Friend Shared Function Abs4(value As Double) As Double
             Return Math.Abs(value)
         End Function
 
-        Friend Shared Function dxg(expression As Object, style As String) As String
+        Friend Shared Function FormatText5(expression As Object, style As String) As String
             Return Format(expression, style)
         End Function
 
-        Friend Shared Function evq(first As String, second As String) As String
+        Friend Shared Function Concat4(first As String, second As String) As String
             Return first + second
         End Function
 
-        Friend Shared Function eqh(value As Double) As Double
+        Friend Shared Function Round9(value As Double) As Double
             Return Math.Round(value)
         End Function
 
-        Friend Shared Function eqi(value As Double) As Double
+        Friend Shared Function Round10(value As Double) As Double
             Return Math.Round(value)
         End Function
 
-        Friend Shared Function ehc() As Color
+        Friend Shared Function GetBlack9() As Color
             Return Color.Black
         End Function
 
-        Friend Shared Function eqj(value As Double) As Double
+        Friend Shared Function Abs5(value As Double) As Double
             Return Math.Abs(value)
         End Function
 
-        Friend Shared Function eqk(value As Double) As Double
+        Friend Shared Function Abs6(value As Double) As Double
             Return Math.Abs(value)
         End Function
 
-        Friend Shared Function dxh(expression As Object, style As String) As String
+        Friend Shared Function FormatText6(expression As Object, style As String) As String
             Return Format(expression, style)
         End Function
 
-        Friend Shared Function evr(first As String, second As String) As String
+        Friend Shared Function Concat5(first As String, second As String) As String
             Return first + second
         End Function
 
-        Friend Shared Function eql(value As Double) As Double
+        Friend Shared Function Round11(value As Double) As Double
             Return Math.Round(value)
         End Function
 
-        Friend Shared Function eqm(value As Double) As Double
+        Friend Shared Function Round12(value As Double) As Double
             Return Math.Round(value)
         End Function
 
-        Friend Shared Function ehd() As Color
+        Friend Shared Function GetBlack10() As Color
             Return Color.Black
         End Function
 
-        Friend Shared Function eqn(value As Double) As Double
+        Friend Shared Function Abs7(value As Double) As Double
             Return Math.Abs(value)
         End Function
 
-        Friend Shared Function eqo(value As Double) As Double
+        Friend Shared Function Abs8(value As Double) As Double
             Return Math.Abs(value)
         End Function
 
-        Friend Shared Function dxi(expression As Object, style As String) As String
+        Friend Shared Function FormatText7(expression As Object, style As String) As String
             Return Format(expression, style)
         End Function
 
-        Friend Shared Function evs(first As String, second As String) As String
+        Friend Shared Function Concat6(first As String, second As String) As String
             Return first + second
         End Function
 
-        Friend Shared Function bxk(target As Object) As Boolean
+        Friend Shared Function GetCheckBoxChecked(target As Object) As Boolean
             Return CType(target, CheckBox).Checked
         End Function
 
-        Friend Shared Function bxl(target As Object) As Integer
+        Friend Shared Function GetLeft(target As Object) As Integer
             Return CType(target, Control).Left
         End Function
 
-        Friend Shared Function bxm(target As Object) As Integer
+        Friend Shared Function GetTop(target As Object) As Integer
             Return CType(target, Control).Top
         End Function
 
@@ -518,11 +518,11 @@ Partial Public Class frmInputAnalysis
         ''' typed FormStartPosition or FormBorderStyle, not an integer. StartPosition has effect
         ''' only if set before the form is shown.
         ''' </summary>
-        Friend Shared Sub Һ(target As Object, value As FormStartPosition)
+        Friend Shared Sub SetStartPosition(target As Object, value As FormStartPosition)
             CType(target, Form).StartPosition = value
         End Sub
 
-        Friend Shared Sub Һ(target As Object, value As FormBorderStyle)
+        Friend Shared Sub SetFormBorderStyle(target As Object, value As FormBorderStyle)
             CType(target, Form).FormBorderStyle = value
         End Sub
 
@@ -530,7 +530,7 @@ Partial Public Class frmInputAnalysis
         ''' Shows target modally over owner and blocks until it closes. owner must implement
         ''' IWin32Window.
         ''' </summary>
-        Friend Shared Function ctf(target As Object, owner As Object) As DialogResult
+        Friend Shared Function ShowFormDialog(target As Object, owner As Object) As DialogResult
             Return CType(target, Form).ShowDialog(CType(owner, IWin32Window))
         End Function
 
@@ -539,11 +539,11 @@ Partial Public Class frmInputAnalysis
         ''' search returns 1. For example, InStr("abc", "c", Binary) gives 3. CompareMethod.Text
         ''' ignores case.
         ''' </summary>
-        Friend Shared Function exl(text As String, search As String, compare As CompareMethod) As Integer
+        Friend Shared Function FindText1(text As String, search As String, compare As CompareMethod) As Integer
             Return InStr(text, search, compare)
         End Function
 
-        Friend Shared Function exm(text As String, search As String, compare As CompareMethod) As Integer
+        Friend Shared Function FindText2(text As String, search As String, compare As CompareMethod) As Integer
             Return InStr(text, search, compare)
         End Function
 
@@ -551,19 +551,19 @@ Partial Public Class frmInputAnalysis
         ''' Mid is 1-based: Mid("abcdef", 2, 3) gives "bcd". A length past the end is cut short, a
         ''' start past the end gives "", and a start below 1 throws ArgumentException.
         ''' </summary>
-        Friend Shared Function exe(text As String, start As Integer, length As Integer) As String
+        Friend Shared Function MidText1(text As String, start As Integer, length As Integer) As String
             Return Mid(text, start, length)
         End Function
 
-        Friend Shared Function evt(first As String, second As String) As String
+        Friend Shared Function Concat7(first As String, second As String) As String
             Return first + second
         End Function
 
-        Friend Shared Sub dxj(target As Object, value As String)
+        Friend Shared Sub SetFileName(target As Object, value As String)
             CType(target, FileDialog).FileName = value
         End Sub
 
-        Friend Shared Sub dxk(target As Object, value As String)
+        Friend Shared Sub SetInitialDirectory(target As Object, value As String)
             CType(target, FileDialog).InitialDirectory = value
         End Sub
 
@@ -571,18 +571,18 @@ Partial Public Class frmInputAnalysis
         ''' Filter must be description and pattern pairs separated by "|", such as "Text
         ''' files|*.txt|All files|*.*". An odd number of parts throws ArgumentException.
         ''' </summary>
-        Friend Shared Sub dxl(target As Object, value As String)
+        Friend Shared Sub SetFilter(target As Object, value As String)
             CType(target, FileDialog).Filter = value
         End Sub
 
         ''' <summary>
         ''' FilterIndex is 1-based, so 1 selects the first pair in Filter.
         ''' </summary>
-        Friend Shared Sub eeo(target As Object, value As Integer)
+        Friend Shared Sub SetFilterIndex(target As Object, value As Integer)
             CType(target, FileDialog).FilterIndex = value
         End Sub
 
-        Friend Shared Sub dxm(target As Object, value As String)
+        Friend Shared Sub SetTitle(target As Object, value As String)
             CType(target, FileDialog).Title = value
         End Sub
 
@@ -590,18 +590,18 @@ Partial Public Class frmInputAnalysis
         ''' When true, the process current directory is restored after the dialog closes, so later
         ''' relative paths still resolve as before.
         ''' </summary>
-        Friend Shared Sub cls(target As Object, value As Boolean)
+        Friend Shared Sub SetRestoreDirectory(target As Object, value As Boolean)
             CType(target, FileDialog).RestoreDirectory = value
         End Sub
 
         ''' <summary>
         ''' The cast is to SaveFileDialog, so an OpenFileDialog here throws InvalidCastException.
         ''' </summary>
-        Friend Shared Sub clt(target As Object, value As Boolean)
+        Friend Shared Sub SetOverwritePrompt(target As Object, value As Boolean)
             CType(target, SaveFileDialog).OverwritePrompt = value
         End Sub
 
-        Friend Shared Sub clu(target As Object, value As Boolean)
+        Friend Shared Sub SetCheckPathExists(target As Object, value As Boolean)
             CType(target, FileDialog).CheckPathExists = value
         End Sub
 
@@ -609,11 +609,11 @@ Partial Public Class frmInputAnalysis
         ''' Returns OK or Cancel. After Cancel, FileName keeps its previous value, so check the
         ''' result before reading the name.
         ''' </summary>
-        Friend Shared Function bxn(target As Object) As DialogResult
+        Friend Shared Function ShowFileDialog(target As Object) As DialogResult
             Return CType(target, CommonDialog).ShowDialog()
         End Function
 
-        Friend Shared Function bxo(target As Object) As String
+        Friend Shared Function GetFileName(target As Object) As String
             Return CType(target, FileDialog).FileName
         End Function
 
@@ -621,7 +621,7 @@ Partial Public Class frmInputAnalysis
         ''' File.Delete does not throw when the file is absent. It does throw when the directory in
         ''' the path does not exist, or when the file is read-only or in use.
         ''' </summary>
-        Friend Shared Sub esl(path As String)
+        Friend Shared Sub DeleteFile(path As String)
             System.IO.File.Delete(path)
         End Sub
 
@@ -630,26 +630,26 @@ Partial Public Class frmInputAnalysis
         ''' Pair it with ClearProjectError once the error is handled, or later Err checks still see
         ''' it.
         ''' </summary>
-        Friend Shared Sub bxp(ex As Object)
+        Friend Shared Sub SetProjectError1(ex As Object)
             ProjectData.SetProjectError(CType(ex, Exception))
         End Sub
 
-        Friend Shared Function bxq(ex As Object) As String
+        Friend Shared Function GetMessage1(ex As Object) As String
             Return CType(ex, Exception).Message
         End Function
 
-        Friend Shared Function ewz(first As String, second As String, third As String) As String
+        Friend Shared Function Concat8(first As String, second As String, third As String) As String
             Return first + second + third
         End Function
 
-        Friend Shared Function ewh(prompt As Object, buttons As MsgBoxStyle, title As Object) As MsgBoxResult
+        Friend Shared Function ShowMessage2(prompt As Object, buttons As MsgBoxStyle, title As Object) As MsgBoxResult
             Return MsgBox(prompt, buttons, title)
         End Function
 
         ''' <summary>
         ''' Resets the Err object filled by SetProjectError.
         ''' </summary>
-        Friend Shared Sub ehe()
+        Friend Shared Sub ClearProjectError1()
             ProjectData.ClearProjectError()
         End Sub
 
@@ -657,7 +657,7 @@ Partial Public Class frmInputAnalysis
         ''' Throws ArgumentException when name is not a known encoding. The result is typed Object,
         ''' so cast it to Encoding before use.
         ''' </summary>
-        Friend Shared Function esm(name As String) As Object
+        Friend Shared Function GetEncoding(name As String) As Object
             Return Encoding.GetEncoding(name)
         End Function
 
@@ -665,23 +665,23 @@ Partial Public Class frmInputAnalysis
         ''' WriteLine appends the writer's NewLine, CRLF by default, so each call yields exactly one
         ''' line.
         ''' </summary>
-        Friend Shared Sub dxn(writer As Object, value As String)
+        Friend Shared Sub WriteLine1(writer As Object, value As String)
             CType(writer, TextWriter).WriteLine(value)
         End Sub
 
-        Friend Shared Sub dxo(writer As Object, value As String)
+        Friend Shared Sub WriteLine2(writer As Object, value As String)
             CType(writer, TextWriter).WriteLine(value)
         End Sub
 
-        Friend Shared Function evu(first As String, second As String) As String
+        Friend Shared Function Concat9(first As String, second As String) As String
             Return first + second
         End Function
 
-        Friend Shared Function evv(first As String, second As String) As String
+        Friend Shared Function Concat10(first As String, second As String) As String
             Return first + second
         End Function
 
-        Friend Shared Sub dxp(writer As Object, value As String)
+        Friend Shared Sub WriteLine3(writer As Object, value As String)
             CType(writer, TextWriter).WriteLine(value)
         End Sub
 
@@ -690,43 +690,43 @@ Partial Public Class frmInputAnalysis
         ''' file short. The cast accepts only a StreamWriter, so any other TextWriter throws
         ''' InvalidCastException.
         ''' </summary>
-        Friend Shared Sub bxr(writer As Object)
+        Friend Shared Sub CloseWriter(writer As Object)
             CType(writer, StreamWriter).Close()
         End Sub
 
-        Friend Shared Function exa(first As String, second As String, third As String) As String
+        Friend Shared Function Concat11(first As String, second As String, third As String) As String
             Return first + second + third
         End Function
 
-        Friend Shared Function ewi(prompt As Object, buttons As MsgBoxStyle, title As Object) As MsgBoxResult
+        Friend Shared Function ShowMessage3(prompt As Object, buttons As MsgBoxStyle, title As Object) As MsgBoxResult
             Return MsgBox(prompt, buttons, title)
         End Function
 
-        Friend Shared Sub bxs(ex As Object)
+        Friend Shared Sub SetProjectError2(ex As Object)
             ProjectData.SetProjectError(CType(ex, Exception))
         End Sub
 
-        Friend Shared Function bxt(ex As Object) As String
+        Friend Shared Function GetMessage2(ex As Object) As String
             Return CType(ex, Exception).Message
         End Function
 
-        Friend Shared Function exb(first As String, second As String, third As String) As String
+        Friend Shared Function Concat12(first As String, second As String, third As String) As String
             Return first + second + third
         End Function
 
-        Friend Shared Function ewj(prompt As Object, buttons As MsgBoxStyle, title As Object) As MsgBoxResult
+        Friend Shared Function ShowMessage4(prompt As Object, buttons As MsgBoxStyle, title As Object) As MsgBoxResult
             Return MsgBox(prompt, buttons, title)
         End Function
 
-        Friend Shared Sub ehf()
+        Friend Shared Sub ClearProjectError2()
             ProjectData.ClearProjectError()
         End Sub
 
-        Friend Shared Function dxq(expression As Object, style As String) As String
+        Friend Shared Function FormatText8(expression As Object, style As String) As String
             Return Format(expression, style)
         End Function
 
-        Friend Shared Function evw(first As String, second As String) As String
+        Friend Shared Function Concat13(first As String, second As String) As String
             Return first + second
         End Function
 
@@ -735,46 +735,46 @@ Partial Public Class frmInputAnalysis
         ''' codes, so "B" sorts before "a". Text compares case-insensitively with the current
         ''' culture. Nothing compares equal to "".
         ''' </summary>
-        Friend Shared Function euv(left As String, right As String, textCompare As Boolean) As Integer
+        Friend Shared Function CompareText1(left As String, right As String, textCompare As Boolean) As Integer
             Return StrComp(left, right, If(textCompare, CompareMethod.Text, CompareMethod.Binary))
         End Function
 
-        Friend Shared Function evx(first As String, second As String) As String
+        Friend Shared Function Concat14(first As String, second As String) As String
             Return first + second
         End Function
 
-        Friend Shared Function ewk(prompt As Object, buttons As MsgBoxStyle, title As Object) As MsgBoxResult
+        Friend Shared Function ShowMessage5(prompt As Object, buttons As MsgBoxStyle, title As Object) As MsgBoxResult
             Return MsgBox(prompt, buttons, title)
         End Function
 
-        Friend Shared Function ewl(prompt As Object, buttons As MsgBoxStyle, title As Object) As MsgBoxResult
+        Friend Shared Function ShowMessage6(prompt As Object, buttons As MsgBoxStyle, title As Object) As MsgBoxResult
             Return MsgBox(prompt, buttons, title)
         End Function
 
-        Friend Shared Sub dxr(target As Object, tabPageName As String)
+        Friend Shared Sub SelectTab2(target As Object, tabPageName As String)
             CType(target, TabControl).SelectTab(tabPageName)
         End Sub
 
-        Friend Shared Sub dxs(target As Object, tabPageName As String)
+        Friend Shared Sub SelectTab3(target As Object, tabPageName As String)
             CType(target, TabControl).SelectTab(tabPageName)
         End Sub
 
-        Friend Shared Sub dxt(target As Object, tabPageName As String)
+        Friend Shared Sub SelectTab4(target As Object, tabPageName As String)
             CType(target, TabControl).SelectTab(tabPageName)
         End Sub
 
-        Friend Shared Sub bxu(target As Object)
+        Friend Shared Sub SelectControl2(target As Object)
             CType(target, Control).Select()
         End Sub
 
         ''' <summary>
         ''' Focus returns False when target cannot take focus, for example while hidden or disabled.
         ''' </summary>
-        Friend Shared Function bxv(target As Object) As Boolean
+        Friend Shared Function FocusControl(target As Object) As Boolean
             Return CType(target, Control).Focus()
         End Function
 
-        Friend Shared Function ewm(prompt As Object, buttons As MsgBoxStyle, title As Object) As MsgBoxResult
+        Friend Shared Function ShowMessage7(prompt As Object, buttons As MsgBoxStyle, title As Object) As MsgBoxResult
             Return MsgBox(prompt, buttons, title)
         End Function
 
@@ -782,77 +782,77 @@ Partial Public Class frmInputAnalysis
         ''' PerformClick raises Click only when the button can be selected, meaning visible and
         ''' enabled.
         ''' </summary>
-        Friend Shared Sub bxw(target As Object)
+        Friend Shared Sub PerformClick(target As Object)
             CType(target, Button).PerformClick()
         End Sub
 
-        Friend Shared Sub bxx(target As Object)
+        Friend Shared Sub CloseForm(target As Object)
             CType(target, Form).Close()
         End Sub
 
         ''' <summary>
         ''' With wrap, the move continues on the next row after the last column of a row.
         ''' </summary>
-        Friend Shared Function ehg() As Object
+        Friend Shared Function GetMoveToNextColumnWrap1() As Object
             Return SpreadActions.MoveToNextColumnWrap
         End Function
 
-        Friend Shared Function bxy(value As Object) As Object
+        Friend Shared Function PassValue1(value As Object) As Object
             Return value
         End Function
 
-        Friend Shared Function ehh() As Object
+        Friend Shared Function GetMoveToPreviousColumnWrap1() As Object
             Return SpreadActions.MoveToPreviousColumnWrap
         End Function
 
-        Friend Shared Function bxz(value As Object) As Object
+        Friend Shared Function PassValue2(value As Object) As Object
             Return value
         End Function
 
-        Friend Shared Function ehi() As Object
+        Friend Shared Function GetMoveToNextColumnWrap2() As Object
             Return SpreadActions.MoveToNextColumnWrap
         End Function
 
-        Friend Shared Function bya(value As Object) As Object
+        Friend Shared Function PassValue3(value As Object) As Object
             Return value
         End Function
 
-        Friend Shared Function ehj() As Object
+        Friend Shared Function GetMoveToPreviousColumnWrap2() As Object
             Return SpreadActions.MoveToPreviousColumnWrap
         End Function
 
-        Friend Shared Function byb(value As Object) As Object
+        Friend Shared Function PassValue4(value As Object) As Object
             Return value
         End Function
 
         ''' <summary>
         ''' Pastes cell values only, not formatting.
         ''' </summary>
-        Friend Shared Function ehk() As Object
+        Friend Shared Function GetClipboardPasteValues() As Object
             Return SpreadActions.ClipboardPasteValues
         End Function
 
-        Friend Shared Function byc(value As Object) As Object
+        Friend Shared Function PassValue5(value As Object) As Object
             Return value
         End Function
 
-        Friend Shared Function euw(left As String, right As String, textCompare As Boolean) As Integer
+        Friend Shared Function CompareText2(left As String, right As String, textCompare As Boolean) As Integer
             Return StrComp(left, right, If(textCompare, CompareMethod.Text, CompareMethod.Binary))
         End Function
 
-        Friend Shared Function eux(left As String, right As String, textCompare As Boolean) As Integer
+        Friend Shared Function CompareText3(left As String, right As String, textCompare As Boolean) As Integer
             Return StrComp(left, right, If(textCompare, CompareMethod.Text, CompareMethod.Binary))
         End Function
 
-        Friend Shared Function euy(left As String, right As String, textCompare As Boolean) As Integer
+        Friend Shared Function CompareText4(left As String, right As String, textCompare As Boolean) As Integer
             Return StrComp(left, right, If(textCompare, CompareMethod.Text, CompareMethod.Binary))
         End Function
 
-        Friend Shared Function exn(text As String, search As String, compare As CompareMethod) As Integer
+        Friend Shared Function FindText3(text As String, search As String, compare As CompareMethod) As Integer
             Return InStr(text, search, compare)
         End Function
 
-        Friend Shared Function exo(text As String, search As String, compare As CompareMethod) As Integer
+        Friend Shared Function FindText4(text As String, search As String, compare As CompareMethod) As Integer
             Return InStr(text, search, compare)
         End Function
 
@@ -860,86 +860,86 @@ Partial Public Class frmInputAnalysis
         ''' Trim returns "" for Nothing and strips only leading and trailing spaces, not tabs or
         ''' line breaks.
         ''' </summary>
-        Friend Shared Function esn(text As String) As String
+        Friend Shared Function TrimText1(text As String) As String
             Return Trim(text)
         End Function
 
-        Friend Shared Function exf(text As String, start As Integer, length As Integer) As String
+        Friend Shared Function MidText2(text As String, start As Integer, length As Integer) As String
             Return Mid(text, start, length)
         End Function
 
-        Friend Shared Function eso(text As String) As String
+        Friend Shared Function TrimText2(text As String) As String
             Return Trim(text)
         End Function
 
         ''' <summary>
         ''' Returns everything from start onward, 1-based: Mid("abcdef", 4) gives "def".
         ''' </summary>
-        Friend Shared Function exs(text As String, start As Integer) As String
+        Friend Shared Function MidText3(text As String, start As Integer) As String
             Return Mid(text, start)
         End Function
 
-        Friend Shared Function esp(text As String) As String
+        Friend Shared Function TrimText3(text As String) As String
             Return Trim(text)
         End Function
 
-        Friend Shared Function exg(text As String, start As Integer, length As Integer) As String
+        Friend Shared Function MidText4(text As String, start As Integer, length As Integer) As String
             Return Mid(text, start, length)
         End Function
 
-        Friend Shared Function esq(text As String) As String
+        Friend Shared Function TrimText4(text As String) As String
             Return Trim(text)
         End Function
 
-        Friend Shared Function ext(text As String, start As Integer) As String
+        Friend Shared Function MidText5(text As String, start As Integer) As String
             Return Mid(text, start)
         End Function
 
-        Friend Shared Function esr(text As String) As String
+        Friend Shared Function TrimText5(text As String) As String
             Return Trim(text)
         End Function
 
-        Friend Shared Function exh(text As String, start As Integer, length As Integer) As String
+        Friend Shared Function MidText6(text As String, start As Integer, length As Integer) As String
             Return Mid(text, start, length)
         End Function
 
-        Friend Shared Function ess(text As String) As String
+        Friend Shared Function TrimText6(text As String) As String
             Return Trim(text)
         End Function
 
-        Friend Shared Function exu(text As String, start As Integer) As String
+        Friend Shared Function MidText7(text As String, start As Integer) As String
             Return Mid(text, start)
         End Function
 
-        Friend Shared Function est(text As String) As String
+        Friend Shared Function TrimText7(text As String) As String
             Return Trim(text)
         End Function
 
-        Friend Shared Function exi(text As String, start As Integer, length As Integer) As String
+        Friend Shared Function MidText8(text As String, start As Integer, length As Integer) As String
             Return Mid(text, start, length)
         End Function
 
-        Friend Shared Function esu(text As String) As String
+        Friend Shared Function TrimText8(text As String) As String
             Return Trim(text)
         End Function
 
-        Friend Shared Function exv(text As String, start As Integer) As String
+        Friend Shared Function MidText9(text As String, start As Integer) As String
             Return Mid(text, start)
         End Function
 
-        Friend Shared Function esv(text As String) As String
+        Friend Shared Function TrimText9(text As String) As String
             Return Trim(text)
         End Function
 
-        Friend Shared Function euz(left As String, right As String, textCompare As Boolean) As Integer
+        Friend Shared Function CompareText5(left As String, right As String, textCompare As Boolean) As Integer
             Return StrComp(left, right, If(textCompare, CompareMethod.Text, CompareMethod.Binary))
         End Function
 
-        Friend Shared Function ewn(prompt As Object, buttons As MsgBoxStyle, title As Object) As MsgBoxResult
+        Friend Shared Function ShowMessage8(prompt As Object, buttons As MsgBoxStyle, title As Object) As MsgBoxResult
             Return MsgBox(prompt, buttons, title)
         End Function
 
-        Friend Shared Function ewo(prompt As Object, buttons As MsgBoxStyle, title As Object) As MsgBoxResult
+        Friend Shared Function ShowMessage9(prompt As Object, buttons As MsgBoxStyle, title As Object) As MsgBoxResult
             Return MsgBox(prompt, buttons, title)
         End Function
 
@@ -948,14 +948,14 @@ Partial Public Class frmInputAnalysis
         ''' on the clipboard after the application exits. It can throw ExternalException while
         ''' another process holds the clipboard.
         ''' </summary>
-        Friend Shared Sub byd(data As Object)
+        Friend Shared Sub SetClipboardData1(data As Object)
             Clipboard.SetDataObject(data)
         End Sub
 
         ''' <summary>
         ''' Removes all clipboard content, including content placed by other applications.
         ''' </summary>
-        Friend Shared Sub ehl()
+        Friend Shared Sub ClearClipboard1()
             Clipboard.Clear()
         End Sub
 
@@ -963,25 +963,25 @@ Partial Public Class frmInputAnalysis
         ''' Blocks the calling thread for the whole interval. On the UI thread the form neither
         ''' repaints nor handles input until this returns.
         ''' </summary>
-        Friend Shared Sub etv(milliseconds As Integer)
+        Friend Shared Sub Sleep1(milliseconds As Integer)
             Threading.Thread.Sleep(milliseconds)
         End Sub
 
         ''' <summary>
         ''' Same clipboard rules as above: STA thread only, and the content is not kept after exit.
         ''' </summary>
-        Friend Shared Sub bye(data As Object)
+        Friend Shared Sub SetClipboardData2(data As Object)
             Clipboard.SetDataObject(data)
         End Sub
 
-        Friend Shared Sub ehm()
+        Friend Shared Sub ClearClipboard2()
             Clipboard.Clear()
         End Sub
 
         ''' <summary>
         ''' Blocks the calling thread for the whole interval, like the sleep above.
         ''' </summary>
-        Friend Shared Sub etw(milliseconds As Integer)
+        Friend Shared Sub Sleep2(milliseconds As Integer)
             Threading.Thread.Sleep(milliseconds)
         End Sub
 
@@ -991,38 +991,38 @@ Partial Public Class frmInputAnalysis
         ''' of instance is used. copyBack marks which ByRef arguments are written back into the
         ''' arguments array after the call.
         ''' </summary>
-        Friend Shared Function eta(instance As Object, type As Object, memberName As String, arguments As Object(), argumentNames As String(), typeArguments As System.Type(), copyBack As Boolean()) As Object
+        Friend Shared Function LateGet1(instance As Object, type As Object, memberName As String, arguments As Object(), argumentNames As String(), typeArguments As System.Type(), copyBack As Boolean()) As Object
             Return NewLateBinding.LateGet(instance, CType(type, System.Type), memberName, arguments, argumentNames, typeArguments, copyBack)
         End Function
 
-        Friend Shared Function byf(value As Object) As String
+        Friend Shared Function ToText3(value As Object) As String
             Return CStr(value)
         End Function
 
         ''' <summary>
         ''' Same late-bound lookup as above, so errors surface only at run time.
         ''' </summary>
-        Friend Shared Function etb(instance As Object, type As Object, memberName As String, arguments As Object(), argumentNames As String(), typeArguments As System.Type(), copyBack As Boolean()) As Object
+        Friend Shared Function LateGet2(instance As Object, type As Object, memberName As String, arguments As Object(), argumentNames As String(), typeArguments As System.Type(), copyBack As Boolean()) As Object
             Return NewLateBinding.LateGet(instance, CType(type, System.Type), memberName, arguments, argumentNames, typeArguments, copyBack)
         End Function
 
-        Friend Shared Function byg(value As Object) As String
+        Friend Shared Function ToText4(value As Object) As String
             Return CStr(value)
         End Function
 
-        Friend Shared Function eva(left As String, right As String, textCompare As Boolean) As Integer
+        Friend Shared Function CompareText6(left As String, right As String, textCompare As Boolean) As Integer
             Return StrComp(left, right, If(textCompare, CompareMethod.Text, CompareMethod.Binary))
         End Function
 
-        Friend Shared Function evb(left As String, right As String, textCompare As Boolean) As Integer
+        Friend Shared Function CompareText7(left As String, right As String, textCompare As Boolean) As Integer
             Return StrComp(left, right, If(textCompare, CompareMethod.Text, CompareMethod.Binary))
         End Function
 
-        Friend Shared Function evc(left As String, right As String, textCompare As Boolean) As Integer
+        Friend Shared Function CompareText8(left As String, right As String, textCompare As Boolean) As Integer
             Return StrComp(left, right, If(textCompare, CompareMethod.Text, CompareMethod.Binary))
         End Function
 
-        Friend Shared Function evd(left As String, right As String, textCompare As Boolean) As Integer
+        Friend Shared Function CompareText9(left As String, right As String, textCompare As Boolean) As Integer
             Return StrComp(left, right, If(textCompare, CompareMethod.Text, CompareMethod.Binary))
         End Function
 
@@ -1030,49 +1030,49 @@ Partial Public Class frmInputAnalysis
         ''' SelectedTab is Nothing when the control has no pages, and reading Text from it then
         ''' throws NullReferenceException.
         ''' </summary>
-        Friend Shared Function byh(target As Object) As Object
+        Friend Shared Function GetSelectedTab(target As Object) As Object
             Return CType(target, TabControl).SelectedTab
         End Function
 
-        Friend Shared Function byi(target As Object) As String
+        Friend Shared Function GetTabPageText1(target As Object) As String
             Return CType(target, TabPage).Text
         End Function
 
-        Friend Shared Function eve(left As String, right As String, textCompare As Boolean) As Integer
+        Friend Shared Function CompareText10(left As String, right As String, textCompare As Boolean) As Integer
             Return StrComp(left, right, If(textCompare, CompareMethod.Text, CompareMethod.Binary))
         End Function
 
-        Friend Shared Function evf(left As String, right As String, textCompare As Boolean) As Integer
+        Friend Shared Function CompareText11(left As String, right As String, textCompare As Boolean) As Integer
             Return StrComp(left, right, If(textCompare, CompareMethod.Text, CompareMethod.Binary))
         End Function
 
-        Friend Shared Function evg(left As String, right As String, textCompare As Boolean) As Integer
+        Friend Shared Function CompareText12(left As String, right As String, textCompare As Boolean) As Integer
             Return StrComp(left, right, If(textCompare, CompareMethod.Text, CompareMethod.Binary))
         End Function
 
-        Friend Shared Function evh(left As String, right As String, textCompare As Boolean) As Integer
+        Friend Shared Function CompareText13(left As String, right As String, textCompare As Boolean) As Integer
             Return StrComp(left, right, If(textCompare, CompareMethod.Text, CompareMethod.Binary))
         End Function
 
         ''' <summary>
         ''' Same late-bound lookup, so a wrong member name fails only when called.
         ''' </summary>
-        Friend Shared Function etc(instance As Object, type As Object, memberName As String, arguments As Object(), argumentNames As String(), typeArguments As System.Type(), copyBack As Boolean()) As Object
+        Friend Shared Function LateGet3(instance As Object, type As Object, memberName As String, arguments As Object(), argumentNames As String(), typeArguments As System.Type(), copyBack As Boolean()) As Object
             Return NewLateBinding.LateGet(instance, CType(type, System.Type), memberName, arguments, argumentNames, typeArguments, copyBack)
         End Function
 
-        Friend Shared Function etd(instance As Object, type As Object, memberName As String, arguments As Object(), argumentNames As String(), typeArguments As System.Type(), copyBack As Boolean()) As Object
+        Friend Shared Function LateGet4(instance As Object, type As Object, memberName As String, arguments As Object(), argumentNames As String(), typeArguments As System.Type(), copyBack As Boolean()) As Object
             Return NewLateBinding.LateGet(instance, CType(type, System.Type), memberName, arguments, argumentNames, typeArguments, copyBack)
         End Function
 
-        Friend Shared Function byj(value As Object) As String
+        Friend Shared Function ToText5(value As Object) As String
             Return CStr(value)
         End Function
 
         ''' <summary>
         ''' Same late-bound lookup, so a wrong member name fails only when called.
         ''' </summary>
-        Friend Shared Function ete(instance As Object, type As Object, memberName As String, arguments As Object(), argumentNames As String(), typeArguments As System.Type(), copyBack As Boolean()) As Object
+        Friend Shared Function LateGet5(instance As Object, type As Object, memberName As String, arguments As Object(), argumentNames As String(), typeArguments As System.Type(), copyBack As Boolean()) As Object
             Return NewLateBinding.LateGet(instance, CType(type, System.Type), memberName, arguments, argumentNames, typeArguments, copyBack)
         End Function
 
@@ -1080,30 +1080,30 @@ Partial Public Class frmInputAnalysis
         ''' CInt also rounds halves to even (2.5 gives 2) and throws OverflowException outside the
         ''' Integer range. A String value is parsed with the current culture.
         ''' </summary>
-        Friend Shared Function byk(value As Object) As Integer
+        Friend Shared Function ToInteger(value As Object) As Integer
             Return CInt(value)
         End Function
 
-        Friend Shared Function evi(left As String, right As String, textCompare As Boolean) As Integer
+        Friend Shared Function CompareText14(left As String, right As String, textCompare As Boolean) As Integer
             Return StrComp(left, right, If(textCompare, CompareMethod.Text, CompareMethod.Binary))
         End Function
 
-        Friend Shared Function evj(left As String, right As String, textCompare As Boolean) As Integer
+        Friend Shared Function CompareText15(left As String, right As String, textCompare As Boolean) As Integer
             Return StrComp(left, right, If(textCompare, CompareMethod.Text, CompareMethod.Binary))
         End Function
 
-        Friend Shared Function evk(left As String, right As String, textCompare As Boolean) As Integer
+        Friend Shared Function CompareText16(left As String, right As String, textCompare As Boolean) As Integer
             Return StrComp(left, right, If(textCompare, CompareMethod.Text, CompareMethod.Binary))
         End Function
 
-        Friend Shared Function evl(left As String, right As String, textCompare As Boolean) As Integer
+        Friend Shared Function CompareText17(left As String, right As String, textCompare As Boolean) As Integer
             Return StrComp(left, right, If(textCompare, CompareMethod.Text, CompareMethod.Binary))
         End Function
 
         ''' <summary>
         ''' SelectedIndex is -1 when no page is selected.
         ''' </summary>
-        Friend Shared Function byl(target As Object) As Integer
+        Friend Shared Function GetSelectedIndex(target As Object) As Integer
             Return CType(target, TabControl).SelectedIndex
         End Function
 
@@ -1111,23 +1111,23 @@ Partial Public Class frmInputAnalysis
         ''' This is the index of the header being drawn, not the selected one. Comparing it with
         ''' SelectedIndex tells the selected header apart from the others.
         ''' </summary>
-        Friend Shared Function bym(args As Object) As Integer
+        Friend Shared Function GetIndex1(args As Object) As Integer
             Return CType(args, DrawItemEventArgs).Index
         End Function
 
-        Friend Shared Function ehn() As Color
+        Friend Shared Function GetDarkBlue() As Color
             Return Color.DarkBlue
         End Function
 
-        Friend Shared Function eho() As Color
+        Friend Shared Function GetWhiteSmoke() As Color
             Return Color.WhiteSmoke
         End Function
 
-        Friend Shared Function ehp() As Color
+        Friend Shared Function GetControlColor() As Color
             Return SystemColors.Control
         End Function
 
-        Friend Shared Function ehq() As Color
+        Friend Shared Function GetBlack11() As Color
             Return Color.Black
         End Function
 
@@ -1135,68 +1135,68 @@ Partial Public Class frmInputAnalysis
         ''' This Graphics belongs to the paint event and is valid only while the DrawItem handler
         ''' runs, so it must not be kept.
         ''' </summary>
-        Friend Shared Function byn(args As Object) As Object
+        Friend Shared Function GetGraphics1(args As Object) As Object
             Return CType(args, DrawItemEventArgs).Graphics
         End Function
 
-        Friend Shared Function byo(args As Object) As Rectangle
+        Friend Shared Function GetBounds1(args As Object) As Rectangle
             Return CType(args, DrawItemEventArgs).Bounds
         End Function
 
         ''' <summary>
         ''' brush must be a Brush or the cast throws InvalidCastException.
         ''' </summary>
-        Friend Shared Sub Һ(graphics As Object, brush As Object, rect As Rectangle)
+        Friend Shared Sub FillRectangle(graphics As Object, brush As Object, rect As Rectangle)
             CType(graphics, Graphics).FillRectangle(CType(brush, Brush), rect)
         End Sub
 
-        Friend Shared Function byp(args As Object) As Rectangle
+        Friend Shared Function GetBounds2(args As Object) As Rectangle
             Return CType(args, DrawItemEventArgs).Bounds
         End Function
 
-        Friend Shared Function byr(args As Object) As Rectangle
+        Friend Shared Function GetBounds3(args As Object) As Rectangle
             Return CType(args, DrawItemEventArgs).Bounds
         End Function
 
-        Friend Shared Function byt(args As Object) As Rectangle
+        Friend Shared Function GetBounds4(args As Object) As Rectangle
             Return CType(args, DrawItemEventArgs).Bounds
         End Function
 
-        Friend Shared Function byv(args As Object) As Rectangle
+        Friend Shared Function GetBounds5(args As Object) As Rectangle
             Return CType(args, DrawItemEventArgs).Bounds
         End Function
 
         ''' <summary>
         ''' Alignment sets only horizontal placement; vertical placement comes from LineAlignment.
         ''' </summary>
-        Friend Shared Sub Һ(format As Object, value As StringAlignment)
+        Friend Shared Sub SetAlignment(format As Object, value As StringAlignment)
             CType(format, StringFormat).Alignment = value
         End Sub
 
-        Friend Shared Function byx(args As Object) As Object
+        Friend Shared Function GetGraphics2(args As Object) As Object
             Return CType(args, DrawItemEventArgs).Graphics
         End Function
 
-        Friend Shared Function byy(target As Object) As Object
+        Friend Shared Function GetTabPages(target As Object) As Object
             Return CType(target, TabControl).TabPages
         End Function
 
-        Friend Shared Function byz(args As Object) As Integer
+        Friend Shared Function GetIndex2(args As Object) As Integer
             Return CType(args, DrawItemEventArgs).Index
         End Function
 
         ''' <summary>
         ''' Throws ArgumentOutOfRangeException when index is outside the page collection.
         ''' </summary>
-        Friend Shared Function eep(collection As Object, index As Integer) As Object
+        Friend Shared Function GetTabPage(collection As Object, index As Integer) As Object
             Return CType(collection, TabControl.TabPageCollection).Item(index)
         End Function
 
-        Friend Shared Function bza(target As Object) As String
+        Friend Shared Function GetTabPageText2(target As Object) As String
             Return CType(target, TabPage).Text
         End Function
 
-        Friend Shared Function bzb(target As Object) As Object
+        Friend Shared Function GetFont(target As Object) As Object
             Return CType(target, Control).Font
         End Function
 
@@ -1204,11 +1204,11 @@ Partial Public Class frmInputAnalysis
         ''' Text is laid out inside layout and wrapped or clipped to it. With StringAlignment.Center
         ''' it is centred horizontally in those bounds.
         ''' </summary>
-        Friend Shared Sub Һ(graphics As Object, text As String, font As Object, brush As Object, layout As RectangleF, format As Object)
+        Friend Shared Sub DrawString(graphics As Object, text As String, font As Object, brush As Object, layout As RectangleF, format As Object)
             CType(graphics, Graphics).DrawString(text, CType(font, Font), CType(brush, Brush), layout, CType(format, StringFormat))
         End Sub
 
-        Friend Shared Function bzc(target As Object) As Boolean
+        Friend Shared Function GetRadioButtonChecked(target As Object) As Boolean
             Return CType(target, RadioButton).Checked
         End Function
 
@@ -1216,11 +1216,11 @@ Partial Public Class frmInputAnalysis
         ''' The index of the page being selected or left, which can differ from SelectedIndex during
         ''' the event.
         ''' </summary>
-        Friend Shared Function bzd(args As Object) As Integer
+        Friend Shared Function GetTabPageIndex1(args As Object) As Integer
             Return CType(args, TabControlCancelEventArgs).TabPageIndex
         End Function
 
-        Friend Shared Function ewp(prompt As Object, buttons As MsgBoxStyle, title As Object) As MsgBoxResult
+        Friend Shared Function ShowMessage10(prompt As Object, buttons As MsgBoxStyle, title As Object) As MsgBoxResult
             Return MsgBox(prompt, buttons, title)
         End Function
 
@@ -1228,31 +1228,31 @@ Partial Public Class frmInputAnalysis
         ''' In a Selecting or Deselecting handler, setting Cancel to True keeps the current tab
         ''' selected.
         ''' </summary>
-        Friend Shared Sub clv(args As Object, value As Boolean)
+        Friend Shared Sub SetCancel1(args As Object, value As Boolean)
             CType(args, ComponentModel.CancelEventArgs).Cancel = value
         End Sub
 
-        Friend Shared Function bze(target As Object) As String
+        Friend Shared Function GetTextBoxText(target As Object) As String
             Return CType(target, TextBox).Text
         End Function
 
-        Friend Shared Function esw(text As String) As String
+        Friend Shared Function TrimText10(text As String) As String
             Return Trim(text)
         End Function
 
-        Friend Shared Function evm(left As String, right As String, textCompare As Boolean) As Integer
+        Friend Shared Function CompareText18(left As String, right As String, textCompare As Boolean) As Integer
             Return StrComp(left, right, If(textCompare, CompareMethod.Text, CompareMethod.Binary))
         End Function
 
-        Friend Shared Function bzf(args As Object) As Integer
+        Friend Shared Function GetTabPageIndex2(args As Object) As Integer
             Return CType(args, TabControlCancelEventArgs).TabPageIndex
         End Function
 
-        Friend Shared Function ewq(prompt As Object, buttons As MsgBoxStyle, title As Object) As MsgBoxResult
+        Friend Shared Function ShowMessage11(prompt As Object, buttons As MsgBoxStyle, title As Object) As MsgBoxResult
             Return MsgBox(prompt, buttons, title)
         End Function
 
-        Friend Shared Sub clw(args As Object, value As Boolean)
+        Friend Shared Sub SetCancel2(args As Object, value As Boolean)
             CType(args, ComponentModel.CancelEventArgs).Cancel = value
         End Sub
 
@@ -1260,11 +1260,11 @@ Partial Public Class frmInputAnalysis
         ''' Call MoveNext before the first Current. Current is undefined once MoveNext returns
         ''' False, and the enumerator should be disposed when done.
         ''' </summary>
-        Friend Shared Function bzg(controls As Object) As Object
+        Friend Shared Function GetEnumerator(controls As Object) As Object
             Return CType(controls, Control.ControlCollection).GetEnumerator()
         End Function
 
-        Friend Shared Function bzh(enumerator As Object) As Object
+        Friend Shared Function GetCurrent(enumerator As Object) As Object
             Return CType(enumerator, IEnumerator).Current
         End Function
 
@@ -1272,34 +1272,34 @@ Partial Public Class frmInputAnalysis
         ''' Each AddHandler adds one more subscription, so attaching the same handler twice runs it
         ''' twice per event.
         ''' </summary>
-        Friend Shared Sub ctg(target As Object, handler As Object)
+        Friend Shared Sub AddEnter(target As Object, handler As Object)
             AddHandler CType(target, Control).Enter, CType(handler, EventHandler)
         End Sub
 
-        Friend Shared Sub cth(target As Object, handler As Object)
+        Friend Shared Sub AddTextChanged(target As Object, handler As Object)
             AddHandler CType(target, Control).TextChanged, CType(handler, EventHandler)
         End Sub
 
-        Friend Shared Sub cti(target As Object, handler As Object)
+        Friend Shared Sub AddRadioButtonCheckedChanged(target As Object, handler As Object)
             AddHandler CType(target, RadioButton).CheckedChanged, CType(handler, EventHandler)
         End Sub
 
-        Friend Shared Sub ctj(target As Object, handler As Object)
+        Friend Shared Sub AddCheckBoxCheckedChanged(target As Object, handler As Object)
             AddHandler CType(target, CheckBox).CheckedChanged, CType(handler, EventHandler)
         End Sub
 
-        Friend Shared Function bzi(enumerator As Object) As Boolean
+        Friend Shared Function MoveNext(enumerator As Object) As Boolean
             Return CType(enumerator, IEnumerator).MoveNext()
         End Function
 
-        Friend Shared Sub bzj(target As Object)
+        Friend Shared Sub DisposeObject(target As Object)
             CType(target, IDisposable).Dispose()
         End Sub
 
         ''' <summary>
         ''' The selection shows only while the box has focus, unless HideSelection is False.
         ''' </summary>
-        Friend Shared Sub bzk(target As Object)
+        Friend Shared Sub SelectAll(target As Object)
             CType(target, TextBoxBase).SelectAll()
         End Sub
 
@@ -1307,11 +1307,11 @@ Partial Public Class frmInputAnalysis
         ''' KeyCode carries the key without modifiers, so Ctrl+V gives KeyCode V with Control True;
         ''' test Control and Shift separately.
         ''' </summary>
-        Friend Shared Function bzl(args As Object) As Keys
+        Friend Shared Function GetKeyCode(args As Object) As Keys
             Return CType(args, KeyEventArgs).KeyCode
         End Function
 
-        Friend Shared Function bzm(args As Object) As Boolean
+        Friend Shared Function GetControlKey(args As Object) As Boolean
             Return CType(args, KeyEventArgs).Control
         End Function
 
@@ -1319,11 +1319,11 @@ Partial Public Class frmInputAnalysis
         ''' ActiveControl is Nothing when nothing in the container is active, and it may be a nested
         ''' container rather than the innermost focused control.
         ''' </summary>
-        Friend Shared Function bzn(container As Object) As Object
+        Friend Shared Function GetActiveControl(container As Object) As Object
             Return CType(container, ContainerControl).ActiveControl
         End Function
 
-        Friend Shared Function bzo(args As Object) As Boolean
+        Friend Shared Function GetShiftKey(args As Object) As Boolean
             Return CType(args, KeyEventArgs).Shift
         End Function
 
@@ -1333,7 +1333,7 @@ Partial Public Class frmInputAnalysis
         ''' child controls, and wrap restarts at the ends. Returns False when no control was
         ''' activated.
         ''' </summary>
-        Friend Shared Function Һ(container As Object, control As Object, forward As Boolean, tabStopOnly As Boolean, nested As Boolean, wrap As Boolean) As Boolean
+        Friend Shared Function SelectNextControl(container As Object, control As Object, forward As Boolean, tabStopOnly As Boolean, nested As Boolean, wrap As Boolean) As Boolean
             Return CType(container, Control).SelectNextControl(CType(control, Control), forward, tabStopOnly, nested, wrap)
         End Function
 

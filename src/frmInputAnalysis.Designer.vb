@@ -2,13 +2,13 @@
 Partial Public Class frmInputAnalysis
     Inherits System.Windows.Forms.Form
 
-    'フォームの破棄は Μ.DisposeForm で行う
+    'フォームの破棄は FormProxies.DisposeForm で行う
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
-        Μ.DisposeForm(Me, disposing)
+        FormProxies.DisposeForm(Me, disposing)
     End Sub
 
-    ''' <summary>Μ.Һ から基本クラスの Dispose を呼ぶ</summary>
+    ''' <summary>FormProxies.DisposeBase から基本クラスの Dispose を呼ぶ</summary>
     Private Sub DisposeBase(ByVal disposing As Boolean)
         MyBase.Dispose(disposing)
     End Sub

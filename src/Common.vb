@@ -8,7 +8,7 @@ Public Class Common
 
 	Public Const COMPANY_NAME As String = "JalveVan"
 	Public Const APP_NAME As String = "Gene-Wave_V3"
-	Private Const BACKUP_FOIDER_NAME As String = APP_NAME & ".BAK"
+	Private Const BACKUP_FOLDER_NAME As String = APP_NAME & ".BAK"
 	Public Shared Property ExecSCNPMainCls() As Object = New Object
 
     ''' <summary>新しい「Common」オブジェクトを初期化します</summary>
@@ -51,7 +51,7 @@ Public Class Common
 
     ''' <summary>GW3アプリケーションの設定ファイルのディレクトリフルパス(fpr V3.0.0.0)</summary>
     Function GetBackUpDirectoryRoot() As Object
-        Return Path.Combine(CStr(GetSCDirectory()), BACKUP_FOIDER_NAME)
+        Return Path.Combine(CStr(GetSCDirectory()), BACKUP_FOLDER_NAME)
     End Function
 
     ''' <summary>バックアップ格納フォルダ　※オリジナル格納先(旧バージョン)</summary>

@@ -15,7 +15,7 @@ Partial Public Class frmInputAnalysis
     ''' <summary>目標スペクトルの行数</summary>
     Public ReadOnly MaxRowCount As Integer = 100
     ''' <summary>CheckBox9～12 の切り替え中</summary>
-    Private f As Boolean
+    Private DelimitChanging As Boolean
 #End Region
 
 #Region "イベントの接続"

@@ -14,8 +14,8 @@ Partial Public Class frmInputAnalysis
     '
     '   Button7_Click
     '   Button8_Click
-    '   RadioButton_CheckedChanged
-    '   Button7_Click1
+    '   CheckBoxDelimit_CheckedChanged
+    '   Label25_TextChanged
     '   Button11_Click
     '   Sheet1_Change
     '   TrifunacCheckBox_CheckChanged
@@ -171,11 +171,11 @@ Partial Public Class frmInputAnalysis
         Me.DataChangeFlag = True
     End Sub
 
-    Public Sub RadioButton_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles CheckBox9.CheckedChanged, CheckBox10.CheckedChanged, CheckBox11.CheckedChanged, CheckBox12.CheckedChanged
-        ' Setting Checked below raises this handler again for the other boxes; f blocks that
-        ' re-entry so the four boxes act as one exclusive group.
-        If Not f Then
-            f = True
+    Public Sub CheckBoxDelimit_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles CheckBox9.CheckedChanged, CheckBox10.CheckedChanged, CheckBox11.CheckedChanged, CheckBox12.CheckedChanged
+        ' Setting Checked below raises this handler again for the other boxes; DelimitChanging
+        ' blocks that re-entry so the four boxes act as one exclusive group.
+        If Not DelimitChanging Then
+            DelimitChanging = True
 
             Select Case sender.name
                 Case "CheckBox9"
@@ -214,11 +214,11 @@ Partial Public Class frmInputAnalysis
                     Me.TextBox18.Visible = True
                     Me.TextBox23.Visible = True
             End Select
-            f = False
+            DelimitChanging = False
         End If
     End Sub
 
-    Private Sub Button7_Click1(ByVal sender As Object, ByVal e As EventArgs) Handles Label25.TextChanged
+    Private Sub Label25_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles Label25.TextChanged
         If Me.Label25.Text <> "" Then
             Me.Button7.Enabled = True
         End If

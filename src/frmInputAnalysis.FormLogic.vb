@@ -266,7 +266,7 @@ Partial Public Class frmInputAnalysis
                 End If
 
                 GeneWaveData.InputData.MinSpectralRatio.ConditionValue = form.TextBox7.Text
-                GeneWaveData.InputData.MinSpectralRatio.CheckFlag = CBool(form.CheckBox3.Checked)
+                GeneWaveData.InputData.MinSpectralRatio.CheckFlag = form.CheckBox3.Checked
                 GeneWaveData.InputData.MinSIvalue.ConditionValue = form.TextBox10.Text
                 GeneWaveData.InputData.MinSIvalue.CheckFlag = form.CheckBox5.Checked
                 GeneWaveData.InputData.MaxErrorStandardDeviation.ConditionValue = form.TextBox9.Text
@@ -279,7 +279,7 @@ Partial Public Class frmInputAnalysis
                 GeneWaveData.InputData.ConvergenceNumber = CLng(form.TextBox15.Text)
 
                 GeneWaveData.InputData.KokudoKotu.ConditionValue = form.TextBox16.Text
-                GeneWaveData.InputData.KokudoKotu.CheckFlag = CBool(form.CheckBox7.Checked)
+                GeneWaveData.InputData.KokudoKotu.CheckFlag = form.CheckBox7.Checked
 
                 GeneWaveData.InputData.TrifunacFlag = form.CheckBox8.Checked
                 If GeneWaveData.InputData.InitialMode = 1 Then
@@ -343,15 +343,11 @@ Partial Public Class frmInputAnalysis
             Dim pName As Object = sender.name
             'Group box内の切り替え
             If pName = "CheckBox1" Then
-                Dim wsender As CheckBox
-                wsender = form.CheckBox1
-                wsender.Checked = True
+                form.CheckBox1.Checked = True
                 form.CheckBox2.Checked = False
 
             ElseIf pName = "CheckBox2" Then
-                Dim wsender As CheckBox
-                wsender = form.CheckBox2
-                wsender.Checked = True
+                form.CheckBox2.Checked = True
                 form.CheckBox1.Checked = False
             End If
 

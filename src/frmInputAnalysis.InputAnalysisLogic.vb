@@ -164,9 +164,6 @@ Partial Public Class frmInputAnalysis
 #Region "Fsコンテキストメニューイベント"
         Friend Shared Sub SetSpreadInputMap(frm As Object)
 
-            Dim newMap As FarPoint.Win.Spread.InputMap
-            newMap = New FarPoint.Win.Spread.InputMap
-
             Dim focusedMap As InputMap
             focusedMap = DirectCast(frm, frmInputAnalysis).Fs1.GetInputMap(InputMapMode.WhenFocused)
 
@@ -201,7 +198,6 @@ Partial Public Class frmInputAnalysis
 
 #Region "行削除イベント"
         Friend Shared Sub DeleteRowMenuClick(frm As Object, sender As Object, e As Object)
-            Dim activeRow As Integer = DirectCast(frm, frmInputAnalysis).Fs1.ActiveSheet.ActiveRowIndex
             DirectCast(frm, frmInputAnalysis).FsDeleteLines(DirectCast(frm, frmInputAnalysis).Fs1)
             DirectCast(frm, frmInputAnalysis).DataChangeFlag = True
         End Sub
@@ -209,7 +205,6 @@ Partial Public Class frmInputAnalysis
 
 #Region "行挿入イベント"
         Friend Shared Sub InsertRowMenuClick(frm As Object, sender As Object, e As Object)
-            Dim activeRow As Integer = DirectCast(frm, frmInputAnalysis).Fs1.ActiveSheet.ActiveRowIndex
             DirectCast(frm, frmInputAnalysis).FsInsertLines(DirectCast(frm, frmInputAnalysis).Fs1)
             DirectCast(frm, frmInputAnalysis).DataChangeFlag = True
         End Sub
@@ -218,7 +213,6 @@ Partial Public Class frmInputAnalysis
 #Region "タブイベント"
         Friend Shared Sub TabPageSaveEvent(frm As Object, sender As Object, e As Object)
             Dim TabText As String = sender.Text
-            Dim TabName As String = sender.Name
             Select Case TabText
                 Case ""
                     DirectCast(frm, frmInputAnalysis).SetKeisanJyoken()
@@ -243,7 +237,6 @@ Partial Public Class frmInputAnalysis
 
         Friend Shared Sub TabSelectedIndexChanged(frm As Object, sender As Object, e As Object)
             Dim TabText As String = sender.selectedtab.text
-            Dim SelIndex As Integer = sender.selectedindex
             Select Case TabText
                 Case ""
                     DirectCast(frm, frmInputAnalysis).DispKeisanJyoken()

@@ -278,7 +278,6 @@ Partial Public Class frmInputAnalysis
         Dim DispData(20) As String
         Dim ColCount As Integer = 2
 
-        Dim DataWidth As Long
         Dim DataTotalWidth As Integer
 
         'スペクトラムFPの初期化
@@ -326,7 +325,7 @@ Partial Public Class frmInputAnalysis
         DataTotalWidth = 60
 
         For ColNo = 0 To ColCount - 1
-            Me.Sheet1.Columns(ColNo).Width = CType(GetSizeOfWidth(DispData(ColNo)) + 1, Single)
+            Me.Sheet1.Columns(ColNo).Width = GetSizeOfWidth(DispData(ColNo)) + 1
             DataTotalWidth = DataTotalWidth + GetSizeOfWidth(DispData(ColNo))
         Next ColNo
 
@@ -340,7 +339,7 @@ Partial Public Class frmInputAnalysis
         End If
 
         'スペクトラムFPの幅と高さを設定
-        Call SetVariableFarpointWidth(Me.Fs1, CType(DataTotalWidth, Integer))
+        Call SetVariableFarpointWidth(Me.Fs1, DataTotalWidth)
 
         'エディットモードの設定
         Me.Fs1.EditModePermanent = False             '編集モード固定機能
